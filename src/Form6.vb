@@ -1,0 +1,31 @@
+Imports System.IO
+
+Public Class Form6
+
+
+    Private Sub Form6_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Personal is the user's Documents folder.
+        Dim personalFolder As String =
+            Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+
+        Dim CuiFfmpegFolder As String = personalFolder & "\CuiFfmpeg"
+
+
+        If File.Exists(CuiFfmpegFolder) Then
+        Else
+            Dim di As IO.DirectoryInfo = IO.Directory.CreateDirectory(personalFolder & "\CuiFfmpeg")
+        End If
+        Dim filename As String
+        filename = personalFolder & "\CuiFfmpeg\CuiFfmpegError.log"
+
+
+        ' False overwrites the log on every close, written as Shift_JIS.
+        Dim writer As StreamWriter = New StreamWriter(filename, False, System.Text.Encoding.GetEncoding("shift_jis"))
+
+        writer.WriteLine(TextBox1.Text)
+
+        '閉じる
+        writer.Close()
+    End Sub
+
+End Class
