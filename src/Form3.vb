@@ -482,7 +482,7 @@ Public Class Form3
         End If
 
         If Form1.RadioButton8.Checked Then scale = " -s " & Form1.ComboBox8.Text
-        If Form1.RadioButton5.Checked Then scale = " -s " & Form1.TextBox11.Text & "x" & Form1.TextBox10.Text
+        If Form1.RadioButton9.Checked Then scale = " -s " & Form1.TextBox11.Text & "x" & Form1.TextBox10.Text
 
         Dim aco As String = " -acodec wmav2 "
         Dim abit As String = " -b:a " & Form1.ComboBox11.Text
