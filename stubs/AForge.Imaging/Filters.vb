@@ -35,8 +35,8 @@ End Class
 
 ''' <summary>
 ''' Canny edge detection: Gaussian smoothing, Sobel gradient, thinning to one-pixel edges by
-''' non-maximum suppression, and hysteresis between the two thresholds. The thresholds are on a
-''' 0 to 255 scale where 255 is a full black to white step. Edge pixels come out white, the rest
+''' non-maximum suppression, and hysteresis between the two thresholds, which are compared with
+''' the Sobel gradient magnitude of the smoothed gray values. Edge pixels come out white, the rest
 ''' black.
 ''' </summary>
 Public Class CannyEdgeDetector
@@ -78,8 +78,7 @@ Public Class CannyEdgeDetector
             Next
         Next
 
-        ' Sobel gradient, divided by 4 so that a full step reads 255, and its direction rounded
-        ' to 0, 45, 90 or 135 degrees.
+        ' Sobel gradient, with its direction rounded to 0, 45, 90 or 135 degrees.
         Dim magnitude(w - 1, h - 1) As Double
         Dim direction(w - 1, h - 1) As Integer
         For y = 1 To h - 2
@@ -88,7 +87,7 @@ Public Class CannyEdgeDetector
                     smooth(x - 1, y - 1) - 2 * smooth(x - 1, y) - smooth(x - 1, y + 1)
                 Dim gy As Double = smooth(x - 1, y + 1) + 2 * smooth(x, y + 1) + smooth(x + 1, y + 1) -
                     smooth(x - 1, y - 1) - 2 * smooth(x, y - 1) - smooth(x + 1, y - 1)
-                magnitude(x, y) = Math.Sqrt(gx * gx + gy * gy) / 4
+                magnitude(x, y) = Math.Sqrt(gx * gx + gy * gy)
                 Dim angle As Double = Math.Atan2(gy, gx) * 180 / Math.PI
                 If angle < 0 Then angle += 180
                 direction(x, y) = CInt(Math.Round(angle / 45)) Mod 4
