@@ -30,7 +30,6 @@ Public Class Form3
         ' button.
         Me.MinimizeBox = Not Me.MinimizeBox
         '--------------------------------------------
-        Me.Timer3.Interval = NumericUpDown4.Value * 10
         '------------------------------------------------
         Dim chk As String
         Dim myPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\CuiFfmpeg_vlc" & "\CuiFfmpeg1.ini"
@@ -42,6 +41,8 @@ Public Class Form3
                 MsgBox(chk)
             End If
         End If
+        ' Set after ConfLoad, so a saved PTime takes effect.
+        Me.Timer3.Interval = NumericUpDown4.Value * 10
 
 
         shokisettei()
