@@ -172,8 +172,8 @@ Public Class CutEditorTests
                  f3.NumericUpDown4.Value = 20
                  f3.Close()
                  f3 = OpenCutEditor()
-                 Assert.Equal(New Object() {False, 7D, 3D, 2D, 20D},
-                              {f3.CheckBox1.Checked, f3.NumericUpDown1.Value, f3.NumericUpDown2.Value, f3.NumericUpDown3.Value, f3.NumericUpDown4.Value})
+                 Assert.Equal(New Object() {False, 7D, 3D, 2D, 20D, 200},
+                              {f3.CheckBox1.Checked, f3.NumericUpDown1.Value, f3.NumericUpDown2.Value, f3.NumericUpDown3.Value, f3.NumericUpDown4.Value, f3.Timer3.Interval})
              End Sub)
     End Sub
 End Class

@@ -110,11 +110,14 @@ Friend Module Harness
         Return file.Replace("/", "\")
     End Function
 
-    ''' <summary>Shows a new Form1 whose queue holds the rows (path, station) and empties OutDir.</summary>
+    ''' <summary>
+    ''' Shows a new Form1 whose queue holds the rows (path, station), with an empty OutDir and no
+    ''' settings folder until Form1 makes it.
+    ''' </summary>
     Public Function Queue(ParamArray rows As String()()) As Global.CuiFfmpeg.Form1
         If Directory.Exists(OutDir) Then Directory.Delete(OutDir, True)
         Directory.CreateDirectory(OutDir)
-        File.Delete(Home & "/CuiFfmpeg_vlc/CuiFfmpeg1.ini")
+        If Directory.Exists(Home & "/CuiFfmpeg_vlc") Then Directory.Delete(Home & "/CuiFfmpeg_vlc", True)
         Dim f1 = Forms.Form1
         f1.Show()
         f1.TextBox16.Text = OutDir.Replace("/", "\")
