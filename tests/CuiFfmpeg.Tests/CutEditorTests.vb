@@ -54,6 +54,41 @@ Public Class CutEditorTests
     End Sub
 
     <Fact>
+    Public Sub MarksKeepEachRowClosedBeforeTheNext()
+        OnUi(Sub()
+                 Queue({Video("rec", False)})
+                 File.WriteAllLines(OutDir & "/rec.txt", {Line("00:00:01", "00:00:02")})
+                 Dim f3 = OpenCutEditor()
+                 f3.Button4.PerformClick()
+                 f3.Button3.PerformClick()
+                 f3.Button3.PerformClick()
+                 Assert.Equal({"すでにデータがあります追記できません", "終了時間が、入っていません"}, Messages)
+                 Assert.Equal({" 00:00:01 00:00:02 rec", " 00:00:00  rec"}, Cells(f3.DataGridView1))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveDeletesEmptiedGroupsAndLogsAFileWithoutTimes()
+        OnUi(Sub()
+                 Dim f1 = Queue({Video("rec", False)}, {Video("rec2", False)})
+                 File.WriteAllLines(OutDir & "/rec.txt", {Line("00:00:01", "00:00:02")})
+                 File.WriteAllLines(OutDir & "/rec1.txt", {Line("00:00:03", "00:00:04")})
+                 File.WriteAllLines(OutDir & "/rec1Index.txt", {"file 'x'"})
+                 Dim f3 = OpenCutEditor()
+                 f3.DataGridView1.CurrentCell = f3.DataGridView1(1, 1)
+                 f3.指定解除ToolStripMenuItem.PerformClick()
+                 f3.Button5.PerformClick()
+                 Assert.Equal(2, File.ReadAllLines(OutDir & "/rec.txt").Length)
+                 Assert.False(File.Exists(OutDir & "/rec1.txt") OrElse File.Exists(OutDir & "/rec1Index.txt"))
+
+                 Assert.Equal("rec2", f3.TextBox1.Text)
+                 f3.Button5.PerformClick()
+                 Assert.Contains("rec2  「時間が設定されていません", Forms.Form6.TextBox1.Text)
+                 Assert.Equal({"設定完了", ""}, {f1.DataGridView1(1, 0).Value, f1.DataGridView1(1, 1).Value})
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SavedListsAreReadBackWithTheirGroups()
         OnUi(Sub()
                  Queue({Video("rec", False)})

@@ -76,6 +76,27 @@ Public Class LogoTests
     End Sub
 
     <Fact>
+    Public Sub ContinuousCmCutSavesEachFileAndGoesOn()
+        OnUi(Sub()
+                 Dim f4 = OpenLogoTool("TESTTV")
+                 MakeLogo(f4)
+                 f4.Close()
+                 Dim f1 = Forms.Form1
+                 f1.DataGridView1.Rows.Add(Video("logo2", True), "", "TESTTV", "")
+                 Dim f3 = OpenCutEditor()
+                 f3.CheckBox3.Checked = True
+                 f3.Button10.PerformClick()
+                 WaitFor(Function() Messages.Contains("これ以上データがありません"), 240)
+                 For Each name In {"logo", "logo2"}
+                     Dim cut = File.ReadAllLines(OutDir & "/" & name & ".txt").Single()
+                     Assert.InRange(TimeSpan.Parse(cut.Substring(cut.IndexOf("-ss ") + 4, 8)).TotalSeconds, 1, 5)
+                     Assert.InRange(TimeSpan.Parse(cut.Substring(cut.IndexOf("-to ") + 4, 8)).TotalSeconds, 11, 15)
+                 Next
+                 Assert.Equal({"設定完了", "設定完了"}, {f1.DataGridView1(1, 0).Value, f1.DataGridView1(1, 1).Value})
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MissingLogoIsLoggedToForm6AndItsLogFile()
         OnUi(Sub()
                  Queue({Video("rec", False), "NOLOGO"})
