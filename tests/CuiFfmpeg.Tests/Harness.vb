@@ -131,14 +131,14 @@ Friend Module Harness
     Public Function OpenCutEditor() As Global.CuiFfmpeg.Form3
         Forms.Form1.Button2.PerformClick()
         Dim f3 = Forms.Form3
-        WaitFor(Function() f3.Label5.Text <> "Label5")
         WaitStill(f3.VlcControl1, f3.Timer1, f3.Timer3, f3.Timer5)
         Return f3
     End Function
 
-    Public Sub Click(button As Button, Optional f3 As Global.CuiFfmpeg.Form3 = Nothing)
+    ''' <summary>Clicks one of Form3's step buttons and waits until the step has played.</summary>
+    Public Sub Click(button As Button, f3 As Global.CuiFfmpeg.Form3)
         button.PerformClick()
-        If f3 IsNot Nothing Then WaitStill(f3.VlcControl1, f3.Timer3, f3.Timer5)
+        WaitStill(f3.VlcControl1, f3.Timer3, f3.Timer5)
     End Sub
 
     ''' <summary>Each grid row as its cell values joined by spaces.</summary>
