@@ -948,8 +948,9 @@ Public Class Form3
         Dim nowlen As Double = Me.VlcControl1.VlcMediaPlayer.Length / 1000
         ' Each step seeks NumericUpDown4 seconds ahead and pauses. Timer5 then plays until VLC
         ' reports playing, and Timer3 pauses again. This way a fresh frame is on screen before
-        ' Timer2 runs the next check.
-        If nowvv + Form1.NumericUpDown4.Value < nowlen Then
+        ' Timer2 runs the next check. A step is taken only while it and that playback fit before
+        ' the end.
+        If nowvv + Form1.NumericUpDown4.Value + Timer3.Interval / 1000 < nowlen Then
             If Me.VlcControl1.IsPlaying Then
                 Exit Sub
             Else

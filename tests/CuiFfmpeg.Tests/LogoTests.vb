@@ -76,6 +76,18 @@ Public Class LogoTests
     End Sub
 
     <Fact>
+    Public Sub CmCutEndsWhenTheLastStepWouldPlayPastTheEnd()
+        OnUi(Sub()
+                 Queue({Video("logo", True), "TESTTV"})
+                 File.WriteAllLines(Home & "/CuiFfmpeg_vlc/TESTTV.lgo", {"0", "0", "20", "20", "10", "10"})
+                 Dim f3 = OpenCutEditor()
+                 f3.VlcControl1.VlcMediaPlayer.Time = f3.VlcControl1.VlcMediaPlayer.Length - 2050
+                 f3.Button10.PerformClick()
+                 WaitFor(Function() Messages.Contains("データの最後です"), 5)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ContinuousCmCutSavesEachFileAndGoesOn()
         OnUi(Sub()
                  Dim f4 = OpenLogoTool("TESTTV")
