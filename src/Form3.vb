@@ -949,8 +949,8 @@ Public Class Form3
         ' Each step seeks NumericUpDown4 seconds ahead and pauses. Timer5 then plays until VLC
         ' reports playing, and Timer3 pauses again. This way a fresh frame is on screen before
         ' Timer2 runs the next check. A step is taken only while it and that playback fit before
-        ' the end.
-        If nowvv + Form1.NumericUpDown4.Value + Timer3.Interval / 1000 < nowlen Then
+        ' the end; Timer3 skips a tick while Timer5 waits, so the pause may take two intervals.
+        If nowvv + Form1.NumericUpDown4.Value + 2 * Timer3.Interval / 1000 < nowlen Then
             If Me.VlcControl1.IsPlaying Then
                 Exit Sub
             Else
