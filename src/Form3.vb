@@ -15,7 +15,7 @@ Public Class Form3
     Private SizeY As Integer
     Private ZahyouX As Integer
     Private ZahyouY As Integer
-    Private rogo(5000, 2) As Integer
+    Private rogo(1000 * 1000, 2) As Integer
     Private count1 As Integer = 0
     Private StFlgg As Boolean = False
     Private kaishi As Boolean = False
@@ -249,9 +249,9 @@ Public Class Form3
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        ' A new start is refused while the last row has no end. This is checked only once there
-        ' are at least two rows.
-        If Rcount > 0 Then
+        ' A new start is refused while the last row has no end. This is checked once there is a
+        ' row.
+        If Rcount >= 0 Then
             If DataGridView1.Rows(Rcount).Cells(2).Value <> "" Then
 
             Else
@@ -268,8 +268,9 @@ Public Class Form3
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        ' Rcount must index an existing row. The end is written only into that last row and never
+        ' With no row there is nothing to end. The end is written only into the last row and never
         ' overwrites one.
+        If Rcount < 0 Then Exit Sub
         If DataGridView1.Rows(Rcount).Cells(2).Value <> "" Then
             MsgBox("すでにデータがあります追記できません")
             Exit Sub
@@ -456,9 +457,9 @@ Public Class Form3
 
             End If
 
-            ' Each index line has the form file '<path>' and always uses the encoder tab's
-            ' extension.
-            sw2.WriteLine("file '" & Form1.TextBox16.Text & "\" & TextBox1.Text & gnam & (i + 1).ToString & kakutyousi & "'")
+            ' Each index line has the form file '<path>' and names the part with the extension it
+            ' was written with.
+            sw2.WriteLine("file '" & Form1.TextBox16.Text & "\" & TextBox1.Text & gnam & (i + 1).ToString & If(Form1.CheckBox5.Checked, kakutyousi, InpKaku) & "'")
 
 
         Next
@@ -644,6 +645,7 @@ Public Class Form3
             sw.Close()
         Catch ex As Exception
             '例外が発生した時の処理
+            onedat = ex.Message
         End Try
         Return onedat
     End Function
@@ -675,8 +677,8 @@ Public Class Form3
         ' screen.
         Me.TopMost = True
         DataGridView1.Rows.Clear()
-        ' Rcount starts at 0 here, not -1, because detection treats it as the row count.
-        Rcount = 0
+        ' Rcount indexes the last row here too, so the start and end buttons work on the rows found.
+        Rcount = -1
         StFlgg = False
         ' zenkekka is a String, so this stores "0". That matches neither verdict until a
         ' conclusive frame sets it.
@@ -693,8 +695,8 @@ Public Class Form3
 
 
             ' File layout is X and Y offset from the window corner, then width, then height, then
-            ' one x line and one y line per logo point. rogo holds indexes 0 to 5000, so 5001
-            ' points fit; column 0 is unused.
+            ' one x line and one y line per logo point. rogo holds as many points as the logo tool
+            ' makes; column 0 is unused.
             Dim sr As New System.IO.StreamReader(myPath, System.Text.Encoding.GetEncoding("shift_jis"))
             'ロゴの位置とサイズを読み込む
             ZahyouX = sr.ReadLine()
@@ -721,12 +723,13 @@ Public Class Form3
             ' In continuous mode a file without logo data is skipped, and detection moves on to
             ' the next queued file.
             If CheckBox3.Checked Then
-                Button6_Click(Me, System.EventArgs.Empty)
+                COUNTT = COUNTT + 1
                 If Form1.DataGridView1.RowCount <= COUNTT Then
                     MsgBox("これ以上データがありません")
                     COUNTT = COUNTT - 1
                     Exit Sub
                 Else
+                    shokisettei()
                     Button10_Click(Me, System.EventArgs.Empty)
                 End If
             Else
@@ -753,6 +756,7 @@ Public Class Form3
         ' The logo check reads pixels from the screen, not from decoded video, so the logo box
         ' must be visible. Button10 sets TopMost for this, and Form3_Move keeps xx and yy on the
         ' window as it moves.
+        PictureBox1.Image?.Dispose()
         PictureBox1.Image = CType(bmp, Image)
         PictureBox1.Update()
 
@@ -767,6 +771,7 @@ Public Class Form3
 
         Dim image3 As Bitmap = filter3.Apply(image2)
 
+        PictureBox2.Image?.Dispose()
         PictureBox2.Image = CType(image3, Image)
 
         PictureBox2.Update()
@@ -829,6 +834,7 @@ Public Class Form3
         'Cannyフィルタの黒数
 
         Ysyu1 = chousacount(image2, 0, 0)
+        image2.Dispose()
         ' Ysyu1 and YYhan count how many stored logo points are bright at the exact logo offset,
         ' in the grayscale image and the Canny image.
         YYhan = chousacount(frimg, 0, 0)
@@ -934,9 +940,8 @@ Public Class Form3
                 If HanCount > Form1.NumericUpDown5.Value / Form1.NumericUpDown4.Value Then
 
                     If skekkacount < (HanCount * Form1.NumericUpDown9.Value / 100) Then
-                        ' In detection mode Rcount counts rows from 0 instead of indexing the last
-                        ' row, so the open row is Rcount - 1.
-                        DataGridView1.Rows((Rcount - 1)).Cells(2).Value = syujikan
+                        ' Rcount indexes the open row.
+                        DataGridView1.Rows(Rcount).Cells(2).Value = syujikan
                         StFlgg = False
                     End If
                 End If
@@ -968,12 +973,12 @@ Public Class Form3
             Me.TopMost = False
             If StFlgg = True Then
                 Dim ts As TimeSpan = New TimeSpan(0, 0, Me.VlcControl1.VlcMediaPlayer.Time / 1000 + Form1.NumericUpDown6.Value - Form1.NumericUpDown4.Value)
-                DataGridView1.Rows((Rcount - 1)).Cells(2).Value = ts.ToString
+                DataGridView1.Rows(Rcount).Cells(2).Value = ts.ToString
                 If HanCount > 0 Then
                     'グレーゾーンにあった場合は、グレーゾーン開始時の終了時間を入れる
-                    DataGridView1.Rows((Rcount - 1)).Cells(2).Value = syujikan
+                    DataGridView1.Rows(Rcount).Cells(2).Value = syujikan
                 Else
-                    DataGridView1.Rows((Rcount - 1)).Cells(2).Value = ts.ToString
+                    DataGridView1.Rows(Rcount).Cells(2).Value = ts.ToString
                 End If
 
             End If
@@ -1021,6 +1026,8 @@ Public Class Form3
             ' stored after it are not counted.
             If cx + hx >= SizeX Then Return csum
             If cy + hy >= SizeY Then Return csum
+            ' A point pushed past the left or top edge is skipped.
+            If cx + hx < 0 Or cy + hy < 0 Then Continue For
 
             cc = picimg.GetPixel(cx + hx, cy + hy)
             dd = cc.GetBrightness()
@@ -1077,6 +1084,7 @@ Public Class Form3
     End Sub
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        If Me.DataGridView1.CurrentCell Is Nothing Then Exit Sub
         ' CurrentCellAddress.X is the column, so rw holds the column index and cl holds the row
         ' index.
         Dim rw As Integer = DataGridView1.CurrentCellAddress.X
@@ -1151,7 +1159,6 @@ Public Class Form3
                 ' Whole rows are selected so the clipboard carries all four columns, which the
                 ' paste handlers require.
                 DataGridView1.Rows.Item(ce.RowIndex).Selected = True
-                Rcount = Rcount - 1
                 StFlgg = False
                 prevrow = ce.RowIndex
             End If
@@ -1200,6 +1207,7 @@ Public Class Form3
                 addedRow.Cells(i).Value = cells(i)
             Next
             insRow += 1
+            Rcount = Rcount + 1
         Next
 
     End Sub
@@ -1239,6 +1247,7 @@ Public Class Form3
                 addedRow.Cells(i).Value = cells(i)
             Next
             insRow += 1
+            Rcount = Rcount + 1
         Next
     End Sub
 
@@ -1247,7 +1256,6 @@ Public Class Form3
         For Each ce As DataGridViewCell In DataGridView1.SelectedCells
             If ce.RowIndex <> prevrow Then
                 DataGridView1.Rows.Item(ce.RowIndex).Selected = True
-                Rcount = Rcount - 1
                 StFlgg = False
                 prevrow = ce.RowIndex
             End If
@@ -1365,15 +1373,15 @@ Public Class Form3
     End Sub
 
     Private Sub TrackBar1_MouseUp(sender As Object, e As MouseEventArgs) Handles TrackBar1.MouseUp
-        ' The seek applies only when paused, and Timer4 restarts only on that path.
+        ' The seek applies only when paused. Timer4 restarts either way.
         If Not Me.VlcControl1.VlcMediaPlayer.IsPlaying Then
             Me.VlcControl1.Play()
             Me.VlcControl1.VlcMediaPlayer.Time = TrackBar1.Value * 1000
             Timer3.Start()
             Timer5.Start()
 
-            Timer4.Start()
         End If
+        Timer4.Start()
         Button9.Focus()
     End Sub
 

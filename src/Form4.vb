@@ -15,9 +15,9 @@ Public Class Form4
     Private KAISUU As Integer = 1
     ''' <summary>
     ''' Columns 1 and 2 hold x and y of each logo point inside the selection, and heicount is how
-    ''' many rows are filled. At most 10001 points fit.
+    ''' many rows are filled. Every pixel that Pixd counts fits.
     ''' </summary>
-    Dim DoTT(10000, 2) As Integer  '初期位置は横、高さ
+    Dim DoTT(1000 * 1000, 2) As Integer  '初期位置は横、高さ
     Dim Pixd(1000, 1000) As Integer
     Dim heicount As Integer
 
@@ -206,6 +206,7 @@ Public Class Form4
                 ' must be visible and uncovered when this runs.
                 g.CopyFromScreen(New Point(xd, yd), New Point(0, 0), sSampleBmp.Size)
                 g.Dispose()
+                PictureBox1.Image?.Dispose()
                 PictureBox1.Image = sSampleBmp
                 PictureBox1.Update()
 
@@ -213,6 +214,7 @@ Public Class Form4
                 Dim Gray As New AForge.Imaging.Filters.Grayscale(0.2125, 0.7154, 0.0721)
                 Dim filter As System.Drawing.Bitmap
                 filter = Gray.Apply(sSampleBmp)
+                PictureBox3.Image?.Dispose()
                 PictureBox3.Image = filter
                 Dim cannyParam1 As Integer = CInt(TextBox2.Text)
                 Dim cannyParam2 As Integer = CInt(TextBox3.Text)
@@ -221,6 +223,7 @@ Public Class Form4
                 Dim cannyImage As System.Drawing.Bitmap
                 cannyImage = canny.Apply(filter)
 
+                PictureBox2.Image?.Dispose()
                 PictureBox2.Image = cannyImage
 
                 Dim i As Integer
@@ -291,6 +294,8 @@ Public Class Form4
                     g2.DrawEllipse(pen, i, j, 1, 1)
                 Next
                 PictureBox3.Image = SampleBmp2
+                filter.Dispose()
+                pen.Dispose()
                 g2.Dispose()
                 KAISUU = KAISUU + 1
             End If
@@ -405,7 +410,8 @@ Public Class Form4
     End Sub
 
     Private Sub TrackBar2_MouseUp(sender As Object, e As MouseEventArgs) Handles TrackBar2.MouseUp
-
+        ' The position updates start again whether or not the seek applies.
+        Timer3.Start()
         If VlcControl1.VlcMediaPlayer.IsPlaying() = False Then
             'タイマーが動いていたら中止
             'タイマー２０を増やす｛
@@ -413,7 +419,6 @@ Public Class Form4
             VlcControl1.VlcMediaPlayer.Time = TrackBar2.Value * 1000
             VlcControl1.Play()
             Timer2.Start()
-            Timer3.Start()
             Timer4.Start()
             kidouFlg = True
 

@@ -23,15 +23,30 @@ Public Class Form5
         Form4.yd = desktopPt.Y
         Form4.xdj = desktopPt.X
         Form4.ydj = desktopPt.Y
+        ' Until the pointer moves, the end point is the press point, so a click selects nothing.
+        Form4.x = desktopPt.X
+        Form4.y = desktopPt.Y
 
     End Sub
 
     Private Sub Form5_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+        ' The last frame is erased, so it neither stays on screen nor shows in the capture.
+        If Form4.xa <> 0 Then
+            ControlPaint.DrawReversibleFrame(
+                    New Rectangle(Form4.xd, Form4.yd,
+                                  Form4.xa - Form4.xd, Form4.ya - Form4.yd),
+                    Color.White, FrameStyle.Thick)
+        End If
         Form4.zahyouX = Me.Left
         Form4.zahyouY = Me.Top
         stta = False
         ' Zero means no frame is drawn yet, so the next drag starts without erasing.
         Form4.xa = 0
+        ' A drag up or left, or a click, selects nothing and leaves the labels as they were.
+        If Form4.x <= Form4.xd Or Form4.y <= Form4.yd Then
+            Me.Close()
+            Exit Sub
+        End If
         ' Offset from Form4 and size; a press at (300,200) released at (700,500) with Form4 at
         ' (100,50) gives 200,150 and 400x300.
         Form4.Label1.Text = Form4.xd - Form4.Left
@@ -49,6 +64,7 @@ Public Class Form5
         ' Only the Graphics is released; the bitmap stays in the PictureBox.
         g2.Dispose()
 
+        Form4.PictureBox1.Image?.Dispose()
         Form4.PictureBox1.Image = canvas2
 
         Form4.PictureBox1.Update()
@@ -78,6 +94,11 @@ Public Class Form5
             If Form4.xa = 0 Then
                 Form4.xa = Form4.x
                 Form4.ya = Form4.y
+                ' The first frame is drawn too, so the next move erases what is on screen.
+                ControlPaint.DrawReversibleFrame(
+                        New Rectangle(Form4.xd, Form4.yd,
+                                      Form4.xa - Form4.xd, Form4.ya - Form4.yd),
+                        Color.White, FrameStyle.Thick)
 
             Else
                 '消去

@@ -56,9 +56,18 @@ Public Class CutEditorTests
     <Fact>
     Public Sub MarksKeepEachRowClosedBeforeTheNext()
         OnUi(Sub()
-                 Queue({Video("rec", False)})
-                 File.WriteAllLines(OutDir & "/rec.txt", {Line("00:00:01", "00:00:02")})
+                 Queue({Video("rec", False)}, {Video("rec", False)})
                  Dim f3 = OpenCutEditor()
+                 f3.Button4.PerformClick()
+                 f3.Button12.PerformClick()
+                 f3.Button3.PerformClick()
+                 f3.Button3.PerformClick()
+                 Assert.Equal({"終了時間が、入っていません"}, Messages)
+                 Messages.Clear()
+
+                 File.WriteAllLines(OutDir & "/rec.txt", {Line("00:00:01", "00:00:02")})
+                 f3.Button6.PerformClick()
+                 WaitStill(f3.VlcControl1, f3.Timer1, f3.Timer3, f3.Timer5)
                  f3.Button4.PerformClick()
                  f3.Button3.PerformClick()
                  f3.Button3.PerformClick()
@@ -123,9 +132,15 @@ Public Class CutEditorTests
                  pick(2)
                  f3.グループ１ToolStripMenuItem.PerformClick()
                  Assert.Equal({" 00:00:03 00:00:04 rec", " 00:00:01 00:00:02 rec", "1 00:00:05 00:00:06 rec"}, Cells(g))
+                 ' After these edits the start and end buttons still work on the last row.
+                 f3.Button3.PerformClick()
+                 Click(f3.Button1, f3)
+                 f3.Button4.PerformClick()
+                 Assert.Empty(Messages)
+                 Assert.NotEqual("", g(2, 3).Value)
 
                  f3.Button5.PerformClick()
-                 Assert.Equal(2, File.ReadAllLines(OutDir & "/rec.txt").Length)
+                 Assert.Equal(3, File.ReadAllLines(OutDir & "/rec.txt").Length)
                  Assert.Contains("-ss 00:00:05 -to 00:00:06", File.ReadAllText(OutDir & "/rec1.txt"))
              End Sub)
     End Sub
@@ -170,6 +185,11 @@ Public Class CutEditorTests
                  f1.TextBox13.Text = "-c:v libvpx -b:v 1M"
                  f1.TextBox14.Text = "webm"
                  Assert.EndsWith($"""{path}"" -c:v libvpx -b:v 1M ""{o}\rec1.webm""", save())
+
+                 ' Copied parts keep the input's extension, and so does the index.
+                 f1.CheckBox5.Checked = False
+                 Assert.EndsWith($"""{o}\rec1.mp4""", save())
+                 Assert.Equal({$"file '{o}\rec1.mp4'"}, File.ReadAllLines(OutDir & "/recIndex.txt"))
              End Sub)
     End Sub
 
@@ -192,6 +212,28 @@ Public Class CutEditorTests
                  f3.Button6.PerformClick()
                  Assert.Equal("rec2", f3.TextBox1.Text)
                  Assert.Equal({"これ以上データがありません", "これ以上データがありません"}, Messages)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TrackBarsClickedWhilePlayingKeepShowingThePosition()
+        OnUi(Sub()
+                 Dim clickWhilePlaying = Sub(player As Vlc.DotNet.Forms.VlcControl, play As Button, bar As TrackBar)
+                                             play.PerformClick()
+                                             WaitFor(Function() player.IsPlaying)
+                                             Dim r = bar.RectangleToScreen(bar.ClientRectangle)
+                                             Xdotool($"mousemove {r.X + r.Width \ 2} {r.Y + r.Height \ 2} click 1")
+                                         End Sub
+                 Queue({Video("rec", False)})
+                 Dim f3 = OpenCutEditor()
+                 clickWhilePlaying(f3.VlcControl1, f3.Button13, f3.TrackBar1)
+                 Assert.True(f3.Timer4.Enabled)
+                 f3.Close()
+                 Forms.Form1.Button3.PerformClick()
+                 Dim f4 = Forms.Form4
+                 WaitStill(f4.VlcControl1, f4.Timer1, f4.Timer2, f4.Timer4)
+                 clickWhilePlaying(f4.VlcControl1, f4.Button13, f4.TrackBar2)
+                 Assert.True(f4.Timer3.Enabled)
              End Sub)
     End Sub
 

@@ -33,6 +33,9 @@ Public Class LogoTests
         Xdotool($"mousemove {selection.Right} {selection.Bottom}")
         Xdotool("mouseup 1")
         WaitFor(Function() Not Application.OpenForms.OfType(Of Form5)().Any())
+        ' No frame drawn during the drag is left in the capture of the plain overlay.
+        Dim shot = CType(f4.PictureBox1.Image, Bitmap), plain = shot.GetPixel(shot.Width \ 2, shot.Height \ 2)
+        Assert.True(Enumerable.Range(0, shot.Width * shot.Height).All(Function(k) shot.GetPixel(k Mod shot.Width, k \ shot.Width) = plain))
         Pump(500)
         f4.Button3.PerformClick()
         StepLogoTool(f4, 2)
@@ -61,6 +64,48 @@ Public Class LogoTests
     End Sub
 
     <Fact>
+    Public Sub LogoSelectionIgnoresClicksAndBackwardDragsAndTakesLargeAreas()
+        OnUi(Sub()
+                 Dim f4 = OpenLogoTool("BUSYTV")
+                 Dim drag = Sub(pressAt As Point, releaseAt As Point)
+                                f4.Button2.PerformClick()
+                                WaitFor(Function() Application.OpenForms.OfType(Of Form5)().Any(Function(f) f.Visible))
+                                Xdotool($"mousemove {pressAt.X} {pressAt.Y} mousedown 1")
+                                If pressAt <> releaseAt Then
+                                    Xdotool($"mousemove {(releaseAt.X + pressAt.X) \ 2} {(releaseAt.Y + pressAt.Y) \ 2}")
+                                    Xdotool($"mousemove {releaseAt.X} {releaseAt.Y}")
+                                End If
+                                Xdotool("mouseup 1")
+                                WaitFor(Function() Not Application.OpenForms.OfType(Of Form5)().Any())
+                            End Sub
+                 Dim corner = New Point(f4.Left + 300, f4.Top + 200)
+                 drag(corner, corner)
+                 drag(corner, New Point(corner.X - 100, corner.Y - 80))
+                 f4.Button3.PerformClick()
+                 Assert.Equal({"ロゴが選択されていません"}, Messages)
+                 Assert.Equal("0", f4.Label3.Text)
+
+                 ' A checkerboard gives far more edge points than a logo.
+                 Dim board As New Bitmap(400, 300)
+                 For k = 0 To 400 * 300 - 1
+                     board.SetPixel(k Mod 400, k \ 400, If(((k Mod 400) \ 8 + k \ 400 \ 8) Mod 2 = 0, Color.Black, Color.White))
+                 Next
+                 Using busy As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual,
+                     .Bounds = New Rectangle(f4.Left + 20, f4.Top + 20, 400, 300), .BackgroundImage = board}
+                     busy.Show()
+                     Pump(300)
+                     drag(New Point(busy.Left + 10, busy.Top + 10), New Point(busy.Right - 10, busy.Bottom - 10))
+                     Pump(300)
+                     f4.Button3.PerformClick()
+                 End Using
+                 f4.Button1.PerformClick()
+                 Assert.True(File.ReadAllLines(Home & "/CuiFfmpeg_vlc/BUSYTV.lgo").Length > 4 + 2 * 10001)
+                 drag(corner, corner)
+                 Assert.Equal("380", f4.Label3.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CmCutAddsARowForTheStretchThatShowsTheLogo()
         OnUi(Sub()
                  Dim f4 = OpenLogoTool("TESTTV")
@@ -72,6 +117,9 @@ Public Class LogoTests
                  Assert.Equal(1, f3.DataGridView1.RowCount)
                  Assert.InRange(TimeSpan.Parse(CStr(f3.DataGridView1(1, 0).Value)).TotalSeconds, 1, 5)
                  Assert.InRange(TimeSpan.Parse(CStr(f3.DataGridView1(2, 0).Value)).TotalSeconds, 11, 15)
+                 ' The rows found can be added to by hand.
+                 f3.Button3.PerformClick()
+                 Assert.Equal(2, f3.DataGridView1.RowCount)
              End Sub)
     End Sub
 
@@ -79,7 +127,8 @@ Public Class LogoTests
     Public Sub CmCutEndsWhenTheLastStepWouldPlayPastTheEnd()
         OnUi(Sub()
                  Queue({Video("logo", True), "TESTTV"})
-                 File.WriteAllLines(Home & "/CuiFfmpeg_vlc/TESTTV.lgo", {"0", "0", "20", "20", "10", "10"})
+                 ' More than 5001 points, one of them next to the box's top left corner.
+                 File.WriteAllLines(Home & "/CuiFfmpeg_vlc/TESTTV.lgo", {"0", "0", "20", "20"}.Concat(Enumerable.Repeat({"10", "10"}, 5001).SelectMany(Function(p) p)).Concat({"1", "1"}))
                  Dim f3 = OpenCutEditor()
                  f3.VlcControl1.VlcMediaPlayer.Time = f3.VlcControl1.VlcMediaPlayer.Length - 2050
                  f3.Button10.PerformClick()
@@ -111,11 +160,24 @@ Public Class LogoTests
     <Fact>
     Public Sub MissingLogoIsLoggedToForm6AndItsLogFile()
         OnUi(Sub()
-                 Queue({Video("rec", False), "NOLOGO"})
+                 Queue({Video("rec", False), "NOLOGO"}, {Video("rec2", False), "NOLOGO"})
                  File.Delete(Home & "/CuiFfmpeg/CuiFfmpegError.log")
-                 OpenCutEditor().Button10.PerformClick()
+                 Dim f3 = OpenCutEditor()
+                 f3.Button10.PerformClick()
                  Assert.Equal({"データの最後です"}, Messages)
                  Assert.Contains("rec  「ロゴデータがありません", Forms.Form6.TextBox1.Text)
+
+                 ' Continuous mode skips to the next file and stops after the last; the timer only
+                 ' ends a run that would not stop.
+                 f3.CheckBox3.Checked = True
+                 Using guard As New Timer With {.Interval = 5000}
+                     AddHandler guard.Tick, Sub() f3.CheckBox3.Checked = False
+                     guard.Start()
+                     f3.Button10.PerformClick()
+                 End Using
+                 Assert.Equal({"データの最後です", "これ以上データがありません"}, Messages)
+                 Assert.Equal("rec2", f3.TextBox1.Text)
+                 Assert.Contains("rec2  「ロゴデータがありません", Forms.Form6.TextBox1.Text)
                  Forms.Form6.Close()
                  Assert.Contains("ロゴデータがありません", File.ReadAllText(Home & "/CuiFfmpeg/CuiFfmpegError.log", Text.Encoding.GetEncoding("shift_jis")))
              End Sub)
