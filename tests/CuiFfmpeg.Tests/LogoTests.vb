@@ -17,6 +17,22 @@ Public Class LogoTests
     End Sub
 
     ''' <summary>
+    ''' Presses ロゴ選択 and drags over Form5 from pressAt to releaseAt, by way of a point 9 pixels
+    ''' short of it; a click where both are the same.
+    ''' </summary>
+    Private Shared Sub Drag(f4 As Form4, pressAt As Point, releaseAt As Point)
+        f4.Button2.PerformClick()
+        WaitFor(Function() Application.OpenForms.OfType(Of Form5)().Any(Function(f) f.Visible))
+        Xdotool($"mousemove {pressAt.X} {pressAt.Y} mousedown 1")
+        If pressAt <> releaseAt Then
+            Xdotool($"mousemove {releaseAt.X - 9} {releaseAt.Y - 9}")
+            Xdotool($"mousemove {releaseAt.X} {releaseAt.Y}")
+        End If
+        Xdotool("mouseup 1")
+        WaitFor(Function() Not Application.OpenForms.OfType(Of Form5)().Any())
+    End Sub
+
+    ''' <summary>
     ''' Drags a selection around the logo over Form5, runs ロゴ抽出 on two frames that show the logo
     ''' and saves it. Returns the selection in screen coordinates and the logo box inside it.
     ''' </summary>
@@ -26,13 +42,7 @@ Public Class LogoTests
         Dim scale = video.Width / 480
         Dim logo As New Rectangle(video.X + CInt(400 * scale), video.Y + CInt(20 * scale), CInt(50 * scale), CInt(30 * scale))
         Dim selection = Rectangle.Inflate(logo, 8, 8)
-        f4.Button2.PerformClick()
-        WaitFor(Function() Application.OpenForms.OfType(Of Form5)().Any(Function(f) f.Visible))
-        Xdotool($"mousemove {selection.Left} {selection.Top} mousedown 1")
-        Xdotool($"mousemove {selection.Right - 9} {selection.Bottom - 9}")
-        Xdotool($"mousemove {selection.Right} {selection.Bottom}")
-        Xdotool("mouseup 1")
-        WaitFor(Function() Not Application.OpenForms.OfType(Of Form5)().Any())
+        Drag(f4, selection.Location, New Point(selection.Right, selection.Bottom))
         ' No frame drawn during the drag is left in the capture of the plain overlay.
         Dim shot = CType(f4.PictureBox1.Image, Bitmap), plain = shot.GetPixel(shot.Width \ 2, shot.Height \ 2)
         Assert.True(Enumerable.Range(0, shot.Width * shot.Height).All(Function(k) shot.GetPixel(k Mod shot.Width, k \ shot.Width) = plain))
@@ -67,20 +77,9 @@ Public Class LogoTests
     Public Sub LogoSelectionIgnoresClicksAndBackwardDragsAndTakesLargeAreas()
         OnUi(Sub()
                  Dim f4 = OpenLogoTool("BUSYTV")
-                 Dim drag = Sub(pressAt As Point, releaseAt As Point)
-                                f4.Button2.PerformClick()
-                                WaitFor(Function() Application.OpenForms.OfType(Of Form5)().Any(Function(f) f.Visible))
-                                Xdotool($"mousemove {pressAt.X} {pressAt.Y} mousedown 1")
-                                If pressAt <> releaseAt Then
-                                    Xdotool($"mousemove {(releaseAt.X + pressAt.X) \ 2} {(releaseAt.Y + pressAt.Y) \ 2}")
-                                    Xdotool($"mousemove {releaseAt.X} {releaseAt.Y}")
-                                End If
-                                Xdotool("mouseup 1")
-                                WaitFor(Function() Not Application.OpenForms.OfType(Of Form5)().Any())
-                            End Sub
                  Dim corner = New Point(f4.Left + 300, f4.Top + 200)
-                 drag(corner, corner)
-                 drag(corner, New Point(corner.X - 100, corner.Y - 80))
+                 Drag(f4, corner, corner)
+                 Drag(f4, corner, New Point(corner.X - 100, corner.Y - 80))
                  f4.Button3.PerformClick()
                  Assert.Equal({"ロゴが選択されていません"}, Messages)
                  Assert.Equal("0", f4.Label3.Text)
@@ -94,13 +93,13 @@ Public Class LogoTests
                      .Bounds = New Rectangle(f4.Left + 20, f4.Top + 20, 400, 300), .BackgroundImage = board}
                      busy.Show()
                      Pump(300)
-                     drag(New Point(busy.Left + 10, busy.Top + 10), New Point(busy.Right - 10, busy.Bottom - 10))
+                     Drag(f4, New Point(busy.Left + 10, busy.Top + 10), New Point(busy.Right - 10, busy.Bottom - 10))
                      Pump(300)
                      f4.Button3.PerformClick()
                  End Using
                  f4.Button1.PerformClick()
                  Assert.True(File.ReadAllLines(Home & "/CuiFfmpeg_vlc/BUSYTV.lgo").Length > 4 + 2 * 10001)
-                 drag(corner, corner)
+                 Drag(f4, corner, corner)
                  Assert.Equal("380", f4.Label3.Text)
              End Sub)
     End Sub
