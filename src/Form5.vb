@@ -1,10 +1,8 @@
-Imports System.Windows.Forms
-
 Public Class Form5
     ''' <summary>
     ''' Set between mouse down and mouse up; MouseMove draws the frame only while it is True.
     ''' </summary>
-    Dim stta As Boolean = False
+    Dim dragging As Boolean = False
 
     Private Sub Form5_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Cover Form4's bounds so a drag over Form4 is caught by this overlay.
@@ -15,9 +13,8 @@ Public Class Form5
     End Sub
 
     Private Sub Form5_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
-        stta = True
+        dragging = True
         Dim desktopPt As Point = Cursor.Position
-        Dim clientPt As Point = Me.PointToClient(desktopPt)
         ' The press point is kept in screen coordinates, as are all later points.
         Form4.xd = desktopPt.X
         Form4.yd = desktopPt.Y
@@ -39,7 +36,7 @@ Public Class Form5
         End If
         Form4.zahyouX = Me.Left
         Form4.zahyouY = Me.Top
-        stta = False
+        dragging = False
         ' Zero means no frame is drawn yet, so the next drag starts without erasing.
         Form4.xa = 0
         ' A drag up or left, or a click, selects nothing and leaves the labels as they were.
@@ -72,13 +69,10 @@ Public Class Form5
     End Sub
 
     Private Sub Form5_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        If stta = True Then
+        If dragging = True Then
             Dim desktopPt As Point = Cursor.Position
 
-            ' Convert screen coordinate to client coordinate
-            Dim clientPt As Point = Me.PointToClient(desktopPt)
             Form4.x = desktopPt.X
-            Form4.y = desktopPt.Y = desktopPt.X
             Form4.y = desktopPt.Y
             Form4.xj = desktopPt.X
             Form4.yj = desktopPt.Y
