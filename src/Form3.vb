@@ -177,11 +177,11 @@ Public Class Form3
         ElseIf kidouFlg Then
             Exit Sub
         Else
-            Dim TT1 As Long = Me.VlcControl1.VlcMediaPlayer.Length
+            Dim mediaLength As Long = Me.VlcControl1.VlcMediaPlayer.Length
 
             Me.VlcControl1.VlcMediaPlayer.Time = Me.VlcControl1.VlcMediaPlayer.Time + (Me.NumericUpDown1.Value * 1000)
-            If VlcControl1.VlcMediaPlayer.Time > TT1 Then
-                VlcControl1.VlcMediaPlayer.Time = TT1
+            If VlcControl1.VlcMediaPlayer.Time > mediaLength Then
+                VlcControl1.VlcMediaPlayer.Time = mediaLength
             End If
             Me.VlcControl1.Play()
             Timer3.Start()
@@ -233,10 +233,10 @@ Public Class Form3
                 ElseIf kidouFlg Then
                     Exit Sub
                 Else
-                    Dim SS1 As Long = Me.VlcControl1.VlcMediaPlayer.Length
+                    Dim mediaLength As Long = Me.VlcControl1.VlcMediaPlayer.Length
                     Me.VlcControl1.VlcMediaPlayer.Time = Me.VlcControl1.VlcMediaPlayer.Time + (Me.NumericUpDown2.Value * 1000)
-                    If VlcControl1.VlcMediaPlayer.Time > SS1 Then
-                        VlcControl1.VlcMediaPlayer.Time = SS1
+                    If VlcControl1.VlcMediaPlayer.Time > mediaLength Then
+                        VlcControl1.VlcMediaPlayer.Time = mediaLength
                     End If
                     Me.VlcControl1.Play()
                     Timer3.Start()
@@ -307,10 +307,10 @@ Public Class Form3
         ElseIf kidouFlg Then
             Exit Sub
         Else
-            Dim TT3 As Long = Me.VlcControl1.VlcMediaPlayer.Length
+            Dim mediaLength As Long = Me.VlcControl1.VlcMediaPlayer.Length
             Me.VlcControl1.VlcMediaPlayer.Time = Me.VlcControl1.VlcMediaPlayer.Time + (Me.NumericUpDown2.Value * 1000)
-            If VlcControl1.VlcMediaPlayer.Time > TT3 Then
-                VlcControl1.VlcMediaPlayer.Time = TT3
+            If VlcControl1.VlcMediaPlayer.Time > mediaLength Then
+                VlcControl1.VlcMediaPlayer.Time = mediaLength
             End If
             Me.VlcControl1.Play()
             Timer3.Start()
@@ -757,7 +757,7 @@ Public Class Form3
         ' must be visible. Button10 sets TopMost for this, and Form3_Move keeps xx and yy on the
         ' window as it moves.
         PictureBox1.Image?.Dispose()
-        PictureBox1.Image = CType(bmp, Image)
+        PictureBox1.Image = bmp
         PictureBox1.Update()
 
         'グレースケール化
@@ -765,20 +765,18 @@ Public Class Form3
 
         ' Grayscale uses the BT.709 weights. Canny then runs on that grayscale image with low and
         ' high thresholds of 40 and 50.
-        Dim image2 As Bitmap = filter.Apply(bmp)
+        Dim grayImage As Bitmap = filter.Apply(bmp)
 
-        Dim filter3 As AForge.Imaging.Filters.IFilter = New AForge.Imaging.Filters.CannyEdgeDetector(40, 50)
+        Dim cannyFilter As AForge.Imaging.Filters.IFilter = New AForge.Imaging.Filters.CannyEdgeDetector(40, 50)
 
-        Dim image3 As Bitmap = filter3.Apply(image2)
+        Dim cannyImage As Bitmap = cannyFilter.Apply(grayImage)
 
         PictureBox2.Image?.Dispose()
-        PictureBox2.Image = CType(image3, Image)
+        PictureBox2.Image = cannyImage
 
         PictureBox2.Update()
 
 
-        'Cannyフィルタの画像
-        Dim frimg As Bitmap = image3
         Dim c As Color
         Dim cx As Integer
         Dim d As Double
@@ -799,7 +797,7 @@ Public Class Form3
 
             For x = 0 To SizeX - 1
                 '白黒判定個数
-                c = frimg.GetPixel(x, y)
+                c = cannyImage.GetPixel(x, y)
                 d = c.GetBrightness()
                 '輝度の設定必要
                 If d > Form1.NumericUpDown8.Value / 100 Then
@@ -808,7 +806,7 @@ Public Class Form3
                 End If
 
                 '枠線部分の判定--------------------------------------
-                cc = image2.GetPixel(x, y) 'グレースケール
+                cc = grayImage.GetPixel(x, y) 'グレースケール
                 dd = cc.GetBrightness()
                 If ddMax < dd Then
                     ddMax = dd
@@ -833,11 +831,11 @@ Public Class Form3
         '--------------------------------------------------------------------------
         'Cannyフィルタの黒数
 
-        Ysyu1 = chousacount(image2, 0, 0)
-        image2.Dispose()
+        Ysyu1 = chousacount(grayImage, 0, 0)
+        grayImage.Dispose()
         ' Ysyu1 and YYhan count how many stored logo points are bright at the exact logo offset,
         ' in the grayscale image and the Canny image.
-        YYhan = chousacount(frimg, 0, 0)
+        YYhan = chousacount(cannyImage, 0, 0)
         Dim hanned1 As String = "×"
 
 
@@ -849,12 +847,12 @@ Public Class Form3
         Dim WhCount As Integer = 0
         For i = 1 To 4
 
-            If YYhan / innn > chousacount(frimg, i, 0) Then WhCount = WhCount + 1
-            If YYhan / innn > chousacount(frimg, -i, 0) Then WhCount = WhCount + 1
-            If YYhan / innn > chousacount(frimg, 0, i) Then WhCount = WhCount + 1
-            If YYhan / innn > chousacount(frimg, 0, -i) Then WhCount = WhCount + 1
-            If YYhan / innn > chousacount(frimg, i, i) Then WhCount = WhCount + 1
-            If YYhan / innn > chousacount(frimg, -i, -i) Then WhCount = WhCount + 1
+            If YYhan / innn > chousacount(cannyImage, i, 0) Then WhCount = WhCount + 1
+            If YYhan / innn > chousacount(cannyImage, -i, 0) Then WhCount = WhCount + 1
+            If YYhan / innn > chousacount(cannyImage, 0, i) Then WhCount = WhCount + 1
+            If YYhan / innn > chousacount(cannyImage, 0, -i) Then WhCount = WhCount + 1
+            If YYhan / innn > chousacount(cannyImage, i, i) Then WhCount = WhCount + 1
+            If YYhan / innn > chousacount(cannyImage, -i, -i) Then WhCount = WhCount + 1
 
         Next
 
@@ -1085,23 +1083,21 @@ Public Class Form3
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         If Me.DataGridView1.CurrentCell Is Nothing Then Exit Sub
-        ' CurrentCellAddress.X is the column, so rw holds the column index and cl holds the row
-        ' index.
-        Dim rw As Integer = DataGridView1.CurrentCellAddress.X
-        Dim cl As Integer = DataGridView1.CurrentCellAddress.Y
+        Dim col As Integer = DataGridView1.CurrentCellAddress.X
+        Dim row As Integer = DataGridView1.CurrentCellAddress.Y
 
         ' Reversed times only warn; the value is still written.
-        If rw = 1 Then
-            If DataGridView1.Rows(cl).Cells(2).Value <> "" Then
-                Dim chkkp As Integer = SecConv(DataGridView1.Rows(cl).Cells(2).Value)
+        If col = 1 Then
+            If DataGridView1.Rows(row).Cells(2).Value <> "" Then
+                Dim chkkp As Integer = SecConv(DataGridView1.Rows(row).Cells(2).Value)
                 Dim chkst As Double = Me.VlcControl1.VlcMediaPlayer.Time / 1000
                 If chkkp <= chkst Then
                     MsgBox("時間が逆転しています留意")
                 End If
             End If
         End If
-        If rw = 2 Then
-            Dim chkkp As Integer = SecConv(DataGridView1.Rows(cl).Cells(1).Value)
+        If col = 2 Then
+            Dim chkkp As Integer = SecConv(DataGridView1.Rows(row).Cells(1).Value)
             Dim chkst As Double = Me.VlcControl1.VlcMediaPlayer.Time / 1000
             If chkst <= chkkp Then
                 MsgBox("時間が逆転しています留意")
