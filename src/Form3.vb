@@ -574,11 +574,11 @@ Public Class Form3
         ' the folder already exists.
         If System.IO.File.Exists(myPath) Then
         Else
-            Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(myDoc & "\CuiFfmpeg_vlc")
+            System.IO.Directory.CreateDirectory(myPath)
         End If
         ' ConfSave and ConfLoad share one line order: wheel flag 1 or 0, then NumericUpDown1,
         ' NumericUpDown2, NumericUpDown3 and NumericUpDown4.
-        chk = ConfSave(myDoc & "\CuiFfmpeg_vlc\CuiFfmpeg1.ini")
+        chk = ConfSave(myPath & "\CuiFfmpeg1.ini")
 
         If chk <> "" Then
             MsgBox("エラーが発生しました")
@@ -1186,8 +1186,6 @@ Public Class Form3
         copyString = copyString.TrimEnd(CType(vbLf, Char()))
         '行に分割
         Dim rows As String() = copyString.Split(CType(vbLf, Char()))
-        'コピーされた全データの列数が揃っていればtrue
-        Dim allRowsColumnCountIsSame As Boolean = True
         ' Rows before a mismatched line are already inserted when the check fails.
         For Each r As String In rows
             Dim cells As String() = r.Split(CType(vbTab, Char()))
@@ -1227,8 +1225,6 @@ Public Class Form3
         copyString = copyString.TrimEnd(CType(vbLf, Char()))
         '行に分割
         Dim rows As String() = copyString.Split(CType(vbLf, Char()))
-        'コピーされた全データの列数が揃っていればtrue
-        Dim allRowsColumnCountIsSame As Boolean = True
         For Each r As String In rows
             Dim cells As String() = r.Split(CType(vbTab, Char()))
             '行毎の列数が揃っているか確認する

@@ -72,8 +72,6 @@ Public Class Form4
         Dim n As Integer
         Dim mm As Integer = -1
 
-
-        mm = -1
         ' If the row index is past the list, nothing is loaded and the timers stay stopped.
         If Form1.DataGridView1.RowCount > COUNTT Then
             Form1.DataGridView1.CurrentCell = Form1.DataGridView1.Rows.Item(COUNTT).Cells(0)
@@ -250,7 +248,6 @@ Public Class Form4
                         If dOrg > 0.4 Then 'lgoアウトライン抽出
                             Pixd(i, j) = Pixd(i, j) + 1
                         End If
-                        Pixd(i, j) = Pixd(i, j) + 0
 
                         bcolor = filter.GetPixel(i, j)
                         dVal = bcolor.GetBrightness()

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class Form6
 
 
@@ -13,10 +11,10 @@ Public Class Form6
 
         If File.Exists(CuiFfmpegFolder) Then
         Else
-            Dim di As IO.DirectoryInfo = IO.Directory.CreateDirectory(personalFolder & "\CuiFfmpeg")
+            IO.Directory.CreateDirectory(CuiFfmpegFolder)
         End If
         Dim filename As String
-        filename = personalFolder & "\CuiFfmpeg\CuiFfmpegError.log"
+        filename = CuiFfmpegFolder & "\CuiFfmpegError.log"
 
 
         ' False overwrites the log on every close, written as Shift_JIS.
