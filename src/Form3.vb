@@ -6,7 +6,7 @@ Public Class Form3
     Dim InpFileNam As String
     Dim InpDir As String
     Dim InpKaku As String
-    Private EncodePar
+    Private EncodePar As String
 
     '画像辨別用
     Private xx As Integer
@@ -59,26 +59,26 @@ Public Class Form3
         If Form1.DataGridView1.RowCount > COUNTT Then
 
             Form1.DataGridView1.CurrentCell = Form1.DataGridView1.Rows(COUNTT).Cells(0)
-            Dim jkk As String
-            jkk = Form1.DataGridView1.Rows(COUNTT).Cells(0).Value
+            Dim sFilename As String
+            sFilename = Form1.DataGridView1.Rows(COUNTT).Cells(0).Value
             'ファイル名とディレクトリの編集-----------------------------------------------------
             Dim ii As Integer
             ' The scan runs backwards. The last dot sets InpKaku, dot included, and the characters
             ' up to the previous backslash form InpFileNam. For C:\v\rec.ts this gives .ts and
             ' rec, and the loop stops with ii at 7, so InpDir becomes C:\v. With no backslash the
             ' loop runs out and InpDir is empty. Character 0 is never examined.
-            Dim nagasa As Integer = jkk.Length
+            Dim nagasa As Integer = sFilename.Length
             Dim mekt As Integer = 0
             For ii = 1 To nagasa - 1
                 If mekt = 1 Then
-                    If jkk.Substring(nagasa - ii, 1) <> "\" Then
-                        InpFileNam = jkk.Substring(nagasa - ii, 1) & InpFileNam
+                    If sFilename.Substring(nagasa - ii, 1) <> "\" Then
+                        InpFileNam = sFilename.Substring(nagasa - ii, 1) & InpFileNam
                     Else
                         Exit For
                     End If
                 End If
-                If jkk.Substring(nagasa - ii, 1) = "." Then
-                    InpKaku = jkk.Substring(nagasa - ii, ii)
+                If sFilename.Substring(nagasa - ii, 1) = "." Then
+                    InpKaku = sFilename.Substring(nagasa - ii, ii)
                     mekt = 1
                 End If
             Next
@@ -97,7 +97,7 @@ Public Class Form3
             VlcControl1.Rate = NumericUpDown3.Value
 
             '--------------------------------
-            InpDir = jkk.Substring(0, nagasa - ii)
+            InpDir = sFilename.Substring(0, nagasa - ii)
             TextBox1.Text = InpFileNam
             ' Timer1 waits for VLC to report the media length. Timer4 keeps the track bar in step
             ' with playback.

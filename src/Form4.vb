@@ -210,16 +210,16 @@ Public Class Form4
 
                 ' Canny works on the 8-bit gray image, so the colour capture is converted first.
                 Dim Gray As New AForge.Imaging.Filters.Grayscale(0.2125, 0.7154, 0.0721)
-                Dim filter As System.Drawing.Bitmap
-                filter = Gray.Apply(sSampleBmp)
+                Dim grayImage As System.Drawing.Bitmap
+                grayImage = Gray.Apply(sSampleBmp)
                 PictureBox3.Image?.Dispose()
-                PictureBox3.Image = filter
+                PictureBox3.Image = grayImage
                 Dim cannyParam1 As Integer = CInt(TextBox2.Text)
                 Dim cannyParam2 As Integer = CInt(TextBox3.Text)
                 ' CByte throws for values above 255 or text that is not a number.
                 Dim canny As New AForge.Imaging.Filters.CannyEdgeDetector(CByte(cannyParam1), CByte(cannyParam2))
                 Dim cannyImage As System.Drawing.Bitmap
-                cannyImage = canny.Apply(filter)
+                cannyImage = canny.Apply(grayImage)
 
                 PictureBox2.Image?.Dispose()
                 PictureBox2.Image = cannyImage
@@ -249,7 +249,7 @@ Public Class Form4
                             Pixd(i, j) = Pixd(i, j) + 1
                         End If
 
-                        bcolor = filter.GetPixel(i, j)
+                        bcolor = grayImage.GetPixel(i, j)
                         dVal = bcolor.GetBrightness()
                         If SaikoBK < dVal Then
                             SaikoBK = dVal
@@ -291,7 +291,7 @@ Public Class Form4
                     g2.DrawEllipse(pen, i, j, 1, 1)
                 Next
                 PictureBox3.Image = SampleBmp2
-                filter.Dispose()
+                grayImage.Dispose()
                 pen.Dispose()
                 g2.Dispose()
                 KAISUU = KAISUU + 1
