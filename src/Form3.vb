@@ -26,9 +26,7 @@ Public Class Form3
     Private skekkacount As Integer
 
     Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' The designer leaves MinimizeBox at its default True, so this removes the minimise
-        ' button.
-        Me.MinimizeBox = Not Me.MinimizeBox
+        Me.MinimizeBox = False
         '--------------------------------------------
         '------------------------------------------------
         Dim chk As String
@@ -680,9 +678,8 @@ Public Class Form3
         ' Rcount indexes the last row here too, so the start and end buttons work on the rows found.
         Rcount = -1
         StFlgg = False
-        ' zenkekka is a String, so this stores "0". That matches neither verdict until a
-        ' conclusive frame sets it.
-        zenkekka = 0
+        ' "0" matches neither verdict until a conclusive frame sets zenkekka.
+        zenkekka = "0"
         kaishi = True
         ' The logo file is named after column 2 of the queue row and is read from the settings
         ' folder in Documents.
