@@ -904,9 +904,9 @@ Public Class Form3
             '状態スタート
             If StFlgg = False Then
                 'スタートの時間を設定する
-                Dim ts As TimeSpan = New TimeSpan(0, 0, Me.VlcControl1.VlcMediaPlayer.Time / 1000 - Form1.NumericUpDown6.Value)
+                Dim ts As TimeSpan = New TimeSpan(0, 0, Math.Max(0, Me.VlcControl1.VlcMediaPlayer.Time / 1000 - Form1.NumericUpDown6.Value))
                 ' The segment start is pulled back NumericUpDown6 seconds from the first frame
-                ' that shows the logo.
+                ' that shows the logo, but not before the start of the video.
                 DataGridView1.Rows.Add("", ts.ToString, "", TextBox1.Text)
                 ichi = Me.VlcControl1.VlcMediaPlayer.Time / 1000
                 Rcount = Rcount + 1

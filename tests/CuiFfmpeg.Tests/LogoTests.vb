@@ -111,11 +111,13 @@ Public Class LogoTests
                  MakeLogo(f4)
                  f4.Close()
                  Dim f3 = OpenCutEditor()
+                 ' A margin longer than the time before the logo shows pulls the start to 0.
+                 Forms.Form1.NumericUpDown6.Value = 6
                  f3.Button10.PerformClick()
                  WaitFor(Function() Messages.Contains("データの最後です"), 180)
                  Assert.Equal(1, f3.DataGridView1.RowCount)
-                 Assert.InRange(TimeSpan.Parse(CStr(f3.DataGridView1(1, 0).Value)).TotalSeconds, 1, 5)
-                 Assert.InRange(TimeSpan.Parse(CStr(f3.DataGridView1(2, 0).Value)).TotalSeconds, 11, 15)
+                 Assert.Equal("00:00:00", f3.DataGridView1(1, 0).Value)
+                 Assert.InRange(TimeSpan.Parse(CStr(f3.DataGridView1(2, 0).Value)).TotalSeconds, 15, 19)
                  ' The rows found can be added to by hand.
                  f3.Button3.PerformClick()
                  Assert.Equal(2, f3.DataGridView1.RowCount)
